@@ -189,10 +189,10 @@ Public Class frm_updates
             FileOpen(fr, ArtsPath & "update.txt", OpenMode.Random, , , Len(emptyReg))
             Seek(fr, 1)
             FileGet(fr, currentReg, 1)
-            oldSettings = Trim(currentReg.remember)
+            oldSettings = Trim(Replace(currentReg.remember, vbNullChar, ""))
             If oldSettings = "" Then
-                nuevoReg.path = " "
-                nuevoReg.remember = "False"
+                nuevoReg.path = If(Trim(currentReg.path) = "", " ", currentReg.path)
+                nuevoReg.remember = CheckBox1.Checked
                 FilePut(fr, nuevoReg, 1)
             ElseIf CBool(oldSettings) <> CheckBox1.Checked Then
                 nuevoReg.path = currentReg.path
