@@ -8,6 +8,8 @@ Public Class UpdaterTests
     Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "inksep-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly install As String = Path.Combine(root, "install")
     Private ReadOnly marker As String = Path.Combine(root, "installer started")
+    Private ReadOnly saved As String = Path.Combine(root, "saved installer.Exe")
+    Private Const installerName As String = "Inkseps Importer 1.2.0 Final.Exe" ' the name that OK on "new" asks for
 
     Public Sub New()
         Dim assets = Path.Combine(root, "corel", "Inkseps Importer 1 Assets")
@@ -43,8 +45,7 @@ Public Class UpdaterTests
     Public Sub OkOnNewDownloadsTheInstallerWithProgressAndRecordsIt()
         Dim content(1499999) As Byte
         Call New Random(7).NextBytes(content)
-        File.WriteAllBytes(Path.Combine(served, "Inkseps Importer 1.2.0 Final.Exe"), content)
-        Dim saved = Path.Combine(root, "saved installer.Exe")
+        File.WriteAllBytes(Path.Combine(served, installerName), content)
         Dim shown = ""
         RunMain(Sub(f)
                     If TypeOf f IsNot frm_updates Then
@@ -65,9 +66,8 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub CancelWhileDownloadingClosesAndStopsTheDownload()
-        Dim saved = Path.Combine(root, "saved installer.Exe")
         Dim canceled = False
-        File.WriteAllBytes(Path.Combine(served, "Inkseps Importer 1.2.0 Final.Exe"), New Byte(1499999) {})
+        File.WriteAllBytes(Path.Combine(served, installerName), New Byte(1499999) {})
         RunMain(Sub(f)
                     If TypeOf f Is frm_updates Then
                         CType(f, frm_updates).Button4.PerformClick()
@@ -139,7 +139,7 @@ Public Class UpdaterTests
 
     ' A downloaded installer: a script that leaves a mark when it is started.
     Private Function Installer() As String
-        Dim file = Path.Combine(root, "Inkseps Importer 1.2.0 Final.Exe")
+        Dim file = Path.Combine(root, installerName)
         IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & "touch """ & marker & """" & vbLf)
         Process.Start("chmod", "+x """ & file & """").WaitForExit()
         Return file
@@ -158,7 +158,7 @@ Public Class UpdaterTests
 
     ' Answers the save dialog: the proposed name gives way to a full path, then Save.
     Private Shared Sub SaveAs(dialog As Form, file As String)
-        dialog.Controls.OfType(Of ComboBox)().Single(Function(c) c.Text = "Inkseps Importer 1.2.0 Final.Exe").Text = file
+        dialog.Controls.OfType(Of ComboBox)().Single(Function(c) c.Text = installerName).Text = file
         dialog.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Save").PerformClick()
     End Sub
 
