@@ -145,6 +145,9 @@ Public Class frm_updates
             MessageBox.Show("Download Canceled")
             Kill(savedFile)
             Dir(savedFile, FileAttribute.Normal)
+        ElseIf e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+            showPanel("New")
         Else
 
 

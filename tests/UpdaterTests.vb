@@ -65,6 +65,29 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub AFailedDownloadIsReportedAndNotOfferedForInstall()
+        File.Delete(Path.Combine(served, installerName))
+        Dim steps As New List(Of String)
+        RunMain(Sub(f)
+                    Dim window = TryCast(f, frm_updates)
+                    If f.Text = "Save As" Then
+                        SaveAs(f, saved)
+                    ElseIf window Is Nothing Then
+                        steps.Add("message")
+                        f.Close()
+                    ElseIf window.pn_newAvilable.Visible And steps.Count = 0 Then
+                        steps.Add("OK")
+                        window.Button4.PerformClick()
+                    ElseIf Not window.pn_DownloadUpdate.Visible Then
+                        steps.Add(window.Controls.OfType(Of Panel)().Single(Function(p) p.Visible).Name)
+                        window.Close()
+                    End If
+                End Sub)
+        Assert.Equal({"OK", "message", "pn_newAvilable"}, steps)
+        Assert.DoesNotContain(saved, File.ReadAllText(Path.Combine(install, "update.txt")))
+    End Sub
+
+    <Fact>
     Public Sub CancelWhileDownloadingClosesAndStopsTheDownload()
         Dim canceled = False
         File.WriteAllBytes(Path.Combine(served, installerName), New Byte(1499999) {})
