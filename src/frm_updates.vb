@@ -132,7 +132,7 @@ Public Class frm_updates
 
         lbl_Total.Text = Math.Round(totalBytes / (1000 * 1000), 2) & " MB"
         lbl_counter.Text = Math.Round(bytesIn / (1000 * 1000), 2) & " MB"
-        ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
         If downloadComplete = True Then
             sender.CancelAsync()
         End If
