@@ -177,7 +177,8 @@ Public Class frm_updates
         Try
             Process.Start(savedFile)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Return
         End Try
         isInstallUpdate = True
         Me.Close()
