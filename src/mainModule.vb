@@ -19,6 +19,7 @@ Module mainModule
             FileClose(p)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return
         End Try
 
         Try
