@@ -37,7 +37,7 @@ Module mainModule
 
 
             If ownVersion <> "" And internetVersion <> "" Then
-                If CInt(StripNumber(ownVersion)) < CInt(StripNumber(internetVersion)) Then
+                If New Version(ownVersion) < New Version(internetVersion) Then
                     Dim regArchivo As New registro
                     Dim reg As New registro
                     Dim i As Integer

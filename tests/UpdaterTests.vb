@@ -150,10 +150,9 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
-    Public Sub VersionsAreReadAndComparedByTheirDigits()
+    Public Sub VersionsAreReadAndStrippedToTheirDigits()
         Assert.Equal("", wathVersion(Path.Combine(root, "missing history.txt")))
         Assert.Equal("1100", StripNumber(" 1.10.0 "))
-        Assert.True(CInt(StripNumber("1.9.0")) < CInt(StripNumber("1.10.0")))
     End Sub
 
     Private Sub Serve(version As String)
