@@ -34,7 +34,7 @@ Public Class UpdaterTests
         Dim shown = ""
         RunMain(Sub(f)
                     Dim window = CType(f, frm_updates)
-                    Dim visible = window.Controls.OfType(Of Panel)().Single(Function(p) p.Visible) ' its version labels size themselves
+                    Dim visible = ShownPanel(window) ' its version labels size themselves
                     shown = visible.Name & "|" & String.Join(" ", visible.Controls.OfType(Of Label)().Where(Function(l) l.AutoSize).Select(Function(l) l.Text).Reverse())
                     CType(visible.Controls(closer), Button).PerformClick()
                 End Sub)
@@ -79,7 +79,7 @@ Public Class UpdaterTests
                         steps.Add("OK")
                         window.Button4.PerformClick()
                     ElseIf Not window.pn_DownloadUpdate.Visible Then
-                        steps.Add(window.Controls.OfType(Of Panel)().Single(Function(p) p.Visible).Name)
+                        steps.Add(ShownPanel(window).Name)
                         window.Close()
                     End If
                 End Sub)
@@ -122,7 +122,7 @@ Public Class UpdaterTests
         Dim restored As New List(Of String)
         Dim toggle = Sub(f As Form)
                          Dim window = CType(f, frm_updates)
-                         restored.Add(window.Controls.OfType(Of Panel)().Single(Function(p) p.Visible).Name & " " & window.CheckBox1.Checked)
+                         restored.Add(ShownPanel(window).Name & " " & window.CheckBox1.Checked)
                          window.CheckBox1.Checked = Not window.CheckBox1.Checked
                          window.Close()
                      End Sub
@@ -177,6 +177,11 @@ Public Class UpdaterTests
         FilePut(i, reg, 1)
         FileClose(i)
     End Sub
+
+    ' The one panel that the window shows.
+    Private Shared Function ShownPanel(window As frm_updates) As Panel
+        Return window.Controls.OfType(Of Panel)().Single(Function(p) p.Visible)
+    End Function
 
     ' Answers the save dialog: the proposed name gives way to a full path, then Save.
     Private Shared Sub SaveAs(dialog As Form, file As String)
