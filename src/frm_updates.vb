@@ -126,13 +126,13 @@ Public Class frm_updates
     End Sub
 
     Private Sub client_ProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
 
         lbl_Total.Text = Math.Round(totalBytes / (1000 * 1000), 2) & " MB"
         lbl_counter.Text = Math.Round(bytesIn / (1000 * 1000), 2) & " MB"
-        If totalBytes > 0 Then ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString())
+        If totalBytes > 0 Then ProgressBar1.Value = CInt(Math.Truncate(percentage))
         If downloadComplete = True Then
             sender.CancelAsync()
         End If
