@@ -40,7 +40,7 @@ Public Class frm_updates
 
     Private Sub frm_updates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         translateLang()
-        Me.Size = New Point(490, 270)
+        Me.Size = New Size(490, 270)
         Me.StartPosition = FormStartPosition.CenterParent
         Me.Top = My.Computer.Screen.WorkingArea.Height \ 2 - Me.Height \ 2
         Me.Left = My.Computer.Screen.WorkingArea.Width \ 2 - Me.Width \ 2
